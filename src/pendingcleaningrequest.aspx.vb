@@ -149,6 +149,7 @@ Public Class HK_PendingCleaningRequest
 
             Dim yesno As Boolean = False
 
+            If forReturn.ContainsKey("STATUS") Then Return forReturn
             yesno = bizObj.updateCompleteClRequest(dto)
             If yesno = True Then
                 forReturn.Add("STATUS", "1")
