@@ -37,8 +37,8 @@ nginx -p "$root/" -c tools/nginx.conf
 
 url=http://127.0.0.1:8080/HK/PendingCleaningRequest.aspx
 for _ in $(seq 1 60); do
-  curl -fs -o /dev/null "$url" && break
+  curl -fs -o /dev/null "$url" && { echo "$url"; exit 0; }
   sleep 1
 done
-curl -fs -o /dev/null "$url" || { echo "the page did not answer; see $run/fastcgi.log" >&2; exit 1; }
-echo "$url"
+echo "the page did not answer; see $run/fastcgi.log" >&2
+exit 1
