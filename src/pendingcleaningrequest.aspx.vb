@@ -64,6 +64,8 @@ Public Class HK_PendingCleaningRequest
                 Next
             End If
         Catch ex As Exception
+            _grenscript.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to load requests');")
             DT.Dispose()
         Finally
             DT.Dispose()
@@ -137,10 +139,10 @@ Public Class HK_PendingCleaningRequest
                         .sCleanedLocation = locCode.Trim.Replace("'", "''")
                         .sbedcode = ""
                     Else
-                        forReturn.Add("STATUS", "0")
+                        forReturn("STATUS") = "0"
                     End If
                 Else
-                    forReturn.Add("STATUS", "0")
+                    forReturn("STATUS") = "0"
                 End If
 
                 .cStatus = "C"c
@@ -232,6 +234,7 @@ Public Class HK_PendingCleaningRequest
             End If
         Catch ex As Exception
             genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            genFn.RunScript(Me, "ShowError('Warning','Failed to Hold');", True)
         End Try
     End Sub
 End Class

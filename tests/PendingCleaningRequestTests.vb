@@ -95,6 +95,12 @@ Public Class PendingCleaningRequestTests
             Assert.Equal("P", row("req_status"))
             Assert.Equal(DBNull.Value, row("cleaned_date"))
         Next
+
+        Dim log As New FileInfo(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "src", "App_Data", "HouseKeeping.log"))
+        Dim logged As Long = If(log.Exists, log.Length, 0)
+        Assert.Equal("{""d"":{""STATUS"":""0""}}", page.GetSaved("{'cDate':'','reqNo':'R1','empCode':'E7','rMark':'x','pLace':'ROOM','locCode':'B-1'}"))
+        log.Refresh()
+        Assert.Equal(logged, If(log.Exists, log.Length, 0))
     End Sub
 
     <Fact>
