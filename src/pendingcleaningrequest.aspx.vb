@@ -35,7 +35,7 @@ Public Class HK_PendingCleaningRequest
     Protected WithEvents UpdatePanel1 As Global.System.Web.UI.UpdatePanel
     Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
-    Dim _grenscript As New GenFunction
+    Dim _genFn As New GenFunction
 
     Protected Sub FillGrid()
         Dim bizObj As New HouseKeepingBLL
@@ -64,7 +64,7 @@ Public Class HK_PendingCleaningRequest
                 Next
             End If
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             RunScript("ShowError('Error','Failed to load requests');")
             DT.Dispose()
         Finally
@@ -105,7 +105,7 @@ Public Class HK_PendingCleaningRequest
         Dim forReturn As New Dictionary(Of String, String)
         Dim dto As New CleaningRequestDto
         Dim bizObj As New HouseKeepingBLL
-        Dim _grenscript As New GenFunction
+        Dim _genFn As New GenFunction
         Dim clDate As Date
         Dim reqNo As String = ""
         Dim empId As String = ""
@@ -115,7 +115,7 @@ Public Class HK_PendingCleaningRequest
 
         Try
             If Not String.IsNullOrEmpty(paramData("cDate").Trim()) Then
-                _grenscript.ConvertToDate(paramData("cDate").Trim, clDate, "dd/MM/yyyy hh:mm tt")
+                _genFn.ConvertToDate(paramData("cDate").Trim, clDate, "dd/MM/yyyy hh:mm tt")
             Else
                 forReturn.Add("STATUS", "0")
             End If
@@ -161,7 +161,7 @@ Public Class HK_PendingCleaningRequest
 
             Return forReturn
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             forReturn("STATUS") = "0"
             Return forReturn
         End Try
