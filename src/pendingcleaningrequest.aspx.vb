@@ -53,13 +53,12 @@ Public Class HK_PendingCleaningRequest
                 End If
                 grdPendingReqCle.DataSource = DT
                 grdPendingReqCle.DataBind()
-                Dim grid As GridView = grdPendingReqCle
-                For i As Integer = 0 To grid.Rows.Count - 1
-                    Dim lblPriority As Label = DirectCast(grid.Rows(i).Cells(7).FindControl("lblPriority"), Label)
+                For i As Integer = 0 To grdPendingReqCle.Rows.Count - 1
+                    Dim lblPriority As Label = DirectCast(grdPendingReqCle.Rows(i).Cells(7).FindControl("lblPriority"), Label)
                     If lblPriority.Text = "High" Then
-                        grid.Rows(i).Cells(7).Style.Add("color", "rgb(167, 5, 5)")
+                        grdPendingReqCle.Rows(i).Cells(7).Style.Add("color", "rgb(167, 5, 5)")
                     Else
-                        grid.Rows(i).Cells(7).Style.Add("color", "green")
+                        grdPendingReqCle.Rows(i).Cells(7).Style.Add("color", "green")
                     End If
                 Next
             End If
