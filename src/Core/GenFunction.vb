@@ -12,7 +12,7 @@ Namespace Cylaza.Sysatro.CAS.Core
             If addScriptTag Then
                 Script = "$(document).ready(function() {" & "   " & Script & "});"
             End If
-            ScriptManager.RegisterClientScriptBlock(oPage, oPage.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & CType(Rnd(1500), String), Script, True)
+            ScriptManager.RegisterClientScriptBlock(oPage, oPage.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
         End Sub
 
         ''' <summary>Appends the message and the exception to the site's log file (appSettings LogFile).</summary>
