@@ -868,7 +868,6 @@ Namespace ASP
             ' removing a field shifts every index-based cell lookup after it.
             Dim slField As TemplateField = Me.__BuildControl__control18()
             __ctrl.Add(slField)
-            Dim markedAsField As TemplateField
             Dim reqDateField As TemplateField = Me.__BuildControl__control21()
             __ctrl.Add(reqDateField)
             Dim reqDeptField As TemplateField = Me.__BuildControl__control26()
@@ -887,7 +886,7 @@ Namespace ASP
             __ctrl.Add(priorityField)
             Dim remarksField As TemplateField = Me.__BuildControl__control56()
             __ctrl.Add(remarksField)
-            markedAsField = Me.__BuildControl__control61()
+            Dim markedAsField As TemplateField = Me.__BuildControl__control61()
             __ctrl.Add(markedAsField)
         End Sub
 
